@@ -1,6 +1,32 @@
 ' The form is never disposed here: its Disposed handler ends the process (J7).
 Public Class frmSentinelTests
 
+    ' A fixed disk with C:, a removable USB disk with E: and F:, and a USB disk that isn't removable.
+    Private Shared ReadOnly xMaquina As XElement =
+        <Maquina>
+            <Win32_Processor ProcessorId="PROC-0001"/>
+            <Win32_DiskDrive DeviceID="\\.\PHYSICALDRIVE0" InterfaceType="IDE" MediaType="Fixed hard disk media" PNPDeviceID="IDE\DISKFIJO\SERIE-C" Description="Disk drive">
+                <Win32_DiskPartition DeviceID="Disk #0, Partition #0"><Win32_LogicalDisk DeviceID="C:"/></Win32_DiskPartition>
+            </Win32_DiskDrive>
+            <Win32_DiskDrive DeviceID="\\.\PHYSICALDRIVE1" InterfaceType="USB" MediaType="Removable Media" PNPDeviceID="USBSTOR\DISK\SERIE-EF" Description="Disk drive">
+                <Win32_DiskPartition DeviceID="Disk #1, Partition #0"><Win32_LogicalDisk DeviceID="E:"/></Win32_DiskPartition>
+                <Win32_DiskPartition DeviceID="Disk #1, Partition #1"><Win32_LogicalDisk DeviceID="F:"/></Win32_DiskPartition>
+            </Win32_DiskDrive>
+            <Win32_DiskDrive DeviceID="\\.\PHYSICALDRIVE2" InterfaceType="USB" MediaType="External hard disk media" PNPDeviceID="USBSTOR\DISK\SERIE-G" Description="Disk drive">
+                <Win32_DiskPartition DeviceID="Disk #2, Partition #0"><Win32_LogicalDisk DeviceID="G:"/></Win32_DiskPartition>
+            </Win32_DiskDrive>
+        </Maquina>
+
+    Public Sub New()
+        Dim sRuta As String = IO.Path.GetTempFileName()
+        xMaquina.Save(sRuta)
+        Environment.SetEnvironmentVariable("WMI_DATA", sRuta)
+    End Sub
+
+    Private Function fnFilas(ByVal form As frmSentinel) As String()
+        Return form.lstvUSB.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+    End Function
+
     Private Function fnMostrar() As frmSentinel
         Dim form As New frmSentinel
         form.Show()
@@ -14,6 +40,43 @@ Public Class frmSentinelTests
         Dim form As frmSentinel = fnMostrar()
         Assert.True(form.Visible)
         Assert.Equal("SENTINELA USB", form.lblTerminalWiFi.Text)
+        form.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub J2_ListaCadaUsbExtraibleUnaVez()
+        Dim form As New frmSentinel
+        form.sbSENTINELA_ObtenerInfoUSB("E:\", "DATOS")
+        form.sbSENTINELA_ObtenerInfoUSB("F:\", "DATOS")
+        form.sbSENTINELA_ObtenerInfoUSB("G:\", "EXTERNO")
+        Assert.Equal({"E:,F:|DATOS|SERIE-EF"}, fnFilas(form))
+    End Sub
+
+    <Fact>
+    Public Sub J3_ListaLosDiscosFijos()
+        Dim form As New frmSentinel
+        form.sbSENTINELA_ObtenerInfoHDD("C:\", "SISTEMA")
+        form.sbSENTINELA_ObtenerInfoHDD("E:\", "DATOS")
+        Assert.Equal({"C:|SISTEMA|SERIE-C"}, fnFilas(form))
+    End Sub
+
+    <Fact>
+    Public Sub J4_MuestraProcesadorEIP()
+        Dim form As frmSentinel = fnMostrar()
+        Assert.Equal("PROC-0001", form.txtIdEquipo.Text)
+        Assert.Equal("Procesador de muestra @ 3.00GHz", form.txtProcesador.Text)
+        Assert.Contains(Net.IPAddress.Parse(form.txtIP.Text), Net.Dns.GetHostAddresses(Net.Dns.GetHostName()))
+        form.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub J5_BuscarVaciaLaListaYVuelveAExplorar()
+        Dim form As frmSentinel = fnMostrar()
+        form.sbSENTINELA_ObtenerInfoUSB("E:\", "DATOS")
+        form.txtIdEquipo.Text = ""
+        form.cmdBuscar.PerformClick()
+        Assert.Empty(form.lstvUSB.Items)
+        Assert.Equal("PROC-0001", form.txtIdEquipo.Text)
         form.Hide()
     End Sub
 
