@@ -17,7 +17,7 @@ Public Class frmSentinelTests
             </Win32_DiskDrive>
         </Maquina>
 
-    Public Sub New()
+    Shared Sub New()
         Dim sRuta As String = IO.Path.GetTempFileName()
         xMaquina.Save(sRuta)
         Environment.SetEnvironmentVariable("WMI_DATA", sRuta)
