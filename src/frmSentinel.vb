@@ -28,6 +28,9 @@ Public Class frmSentinel
 
             For Each info As IO.DriveInfo In cxDriveInfo
 
+                ' A drive with no media (an empty card reader) has no volume label to read.
+                If Not info.IsReady Then Continue For
+
                 Dim sUnidad As String = info.Name
 
                 Select Case info.DriveType
@@ -135,7 +138,7 @@ Public Class frmSentinel
                     sNombreDisco = moDrive("DeviceID").ToString
                     ' Lower-cased so the "removable" test below does not depend on the case WMI
                     ' returns.
-                    sMFG = moDrive("MediaType").ToString.ToLower
+                    sMFG = Convert.ToString(moDrive("MediaType")).ToLower
 
                     If sMFG.Contains("removable") = True Then 'Verificación de removibles
 
@@ -249,7 +252,7 @@ Public Class frmSentinel
                 For Each moDrive As ManagementObject In searcher.Get()
 
                     sNombreDisco = moDrive("DeviceID").ToString
-                    sMFG = moDrive("MediaType").ToString.ToLower
+                    sMFG = Convert.ToString(moDrive("MediaType")).ToLower
 
                     If sMFG.Contains("fixed") = True Then 'Verificación de fijos
 

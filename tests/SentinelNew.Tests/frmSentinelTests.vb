@@ -1,10 +1,12 @@
 ' The form is never disposed here: its Disposed handler ends the process (J7).
 Public Class frmSentinelTests
 
-    ' A fixed disk with C:, a removable USB disk with E: and F:, and a USB disk that isn't removable.
+    ' A USB card reader with no media (no MediaType), a fixed disk with C:, a removable USB disk with
+    ' E: and F:, and a USB disk that isn't removable.
     Private Shared ReadOnly xMaquina As XElement =
         <Maquina>
             <Win32_Processor ProcessorId="PROC-0001"/>
+            <Win32_DiskDrive DeviceID="\\.\PHYSICALDRIVE3" InterfaceType="USB" PNPDeviceID="USBSTOR\DISK\LECTOR" Description="Disk drive"/>
             <Win32_DiskDrive DeviceID="\\.\PHYSICALDRIVE0" InterfaceType="IDE" MediaType="Fixed hard disk media" PNPDeviceID="IDE\DISKFIJO\SERIE-C" Description="Disk drive">
                 <Win32_DiskPartition DeviceID="Disk #0, Partition #0"><Win32_LogicalDisk DeviceID="C:"/></Win32_DiskPartition>
             </Win32_DiskDrive>
