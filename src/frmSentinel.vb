@@ -91,16 +91,17 @@ Public Class frmSentinel
 
         Dim oQuery As New SelectQuery("Win32_Processor")
 
-        Dim oSearch As New ManagementObjectSearcher(oQuery)
-        Dim oReturn As ManagementObject
+        Using oSearch As New ManagementObjectSearcher(oQuery)
+            Dim oReturn As ManagementObject
 
-        ' Each processor overwrites the previous one, so on several sockets the last ID is kept;
-        ' with none the result is an empty string.
-        For Each oReturn In oSearch.[Get]()
+            ' Each processor overwrites the previous one, so on several sockets the last ID is kept;
+            ' with none the result is an empty string.
+            For Each oReturn In oSearch.[Get]()
 
-            uidID = oReturn("ProcessorId").ToString()
+                uidID = oReturn("ProcessorId").ToString()
 
-        Next
+            Next
+        End Using
 
         Return uidID
 
@@ -194,7 +195,7 @@ Public Class frmSentinel
                         If sUnidadFormat = sUnidadConsulta Then 'Agregar unidad USB
 
                             Me.lstvUSB.LargeImageList = Me.ImageList1
-                            With Me.lstvUSB.Items.Add(sLetraDisco.ToString, icononumero)
+                            With Me.lstvUSB.Items.Add(sLetraDisco.ToString, 0)
 
 
                                 .SubItems.Add(sVolumen)
@@ -208,8 +209,8 @@ Public Class frmSentinel
 
                     End If
 
-                    ' Counts every disk the query returns, matched or not, so the image index is
-                    ' the disk's position in the query result, not the row number.
+                    ' Counts every disk the query returns, matched or not; rows take image 0, the
+                    ' only image in the list.
                     icononumero += 1
 
                 Next
@@ -300,7 +301,7 @@ Public Class frmSentinel
                         If sUnidadFormat = sUnidadConsulta Then 'Agregar unidad
 
                             Me.lstvUSB.LargeImageList = Me.ImageList1
-                            With Me.lstvUSB.Items.Add(sLetraDisco.ToString, icononumero)
+                            With Me.lstvUSB.Items.Add(sLetraDisco.ToString, 0)
 
 
                                 .SubItems.Add(sVolumen)
