@@ -1,4 +1,4 @@
-' The form is never disposed here: its Disposed handler ends the process (J7).
+' The form is never disposed here: its Disposed handler ends the process.
 Public Class frmSentinelTests
 
     ' A USB card reader with no media (no MediaType), a fixed disk with C:, a removable USB disk with
@@ -37,7 +37,7 @@ Public Class frmSentinelTests
     End Function
 
     <Fact>
-    Public Sub J1_ArrancaEnLaVentanaYLaMuestra()
+    Public Sub ArrancaEnLaVentanaYLaMuestra()
         Assert.Equal(GetType(frmSentinel), GetType(frmSentinel).Assembly.EntryPoint.DeclaringType)
         Dim form As frmSentinel = fnMostrar()
         Assert.True(form.Visible)
@@ -46,7 +46,7 @@ Public Class frmSentinelTests
     End Sub
 
     <Fact>
-    Public Sub J2_ListaCadaUsbExtraibleUnaVez()
+    Public Sub ListaCadaUsbExtraibleUnaVez()
         Dim form As New frmSentinel
         form.sbSENTINELA_ObtenerInfoUSB("E:\", "DATOS")
         form.sbSENTINELA_ObtenerInfoUSB("F:\", "DATOS")
@@ -55,7 +55,7 @@ Public Class frmSentinelTests
     End Sub
 
     <Fact>
-    Public Sub J3_ListaLosDiscosFijos()
+    Public Sub ListaLosDiscosFijos()
         Dim form As New frmSentinel
         form.sbSENTINELA_ObtenerInfoHDD("C:\", "SISTEMA")
         form.sbSENTINELA_ObtenerInfoHDD("E:\", "DATOS")
@@ -63,7 +63,7 @@ Public Class frmSentinelTests
     End Sub
 
     <Fact>
-    Public Sub J4_MuestraProcesadorEIP()
+    Public Sub MuestraProcesadorEIP()
         Dim form As frmSentinel = fnMostrar()
         Assert.Equal("PROC-0001", form.txtIdEquipo.Text)
         Assert.Equal("Procesador de muestra @ 3.00GHz", form.txtProcesador.Text)
@@ -72,7 +72,7 @@ Public Class frmSentinelTests
     End Sub
 
     <Fact>
-    Public Sub J5_BuscarVaciaLaListaYVuelveAExplorar()
+    Public Sub BuscarVaciaLaListaYVuelveAExplorar()
         Dim form As frmSentinel = fnMostrar()
         form.sbSENTINELA_ObtenerInfoUSB("E:\", "DATOS")
         form.txtIdEquipo.Text = ""
@@ -83,7 +83,7 @@ Public Class frmSentinelTests
     End Sub
 
     <Fact>
-    Public Sub J6_SeleccionarFilaCopiaSuSerie()
+    Public Sub SeleccionarFilaCopiaSuSerie()
         Dim form As frmSentinel = fnMostrar()
         Dim conSerie As ListViewItem = form.lstvUSB.Items.Add("E:")
         conSerie.SubItems.Add("DATOS")
