@@ -96,7 +96,7 @@ Public Class frmSentinel
 
             ' Each processor overwrites the previous one, so on several sockets the last ID is kept;
             ' with none the result is an empty string.
-            For Each oReturn In oSearch.[Get]()
+            For Each oReturn In oSearch.Get()
 
                 uidID = oReturn("ProcessorId").ToString()
 
