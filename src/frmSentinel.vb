@@ -39,30 +39,30 @@ Public Class frmSentinel
                     Case IO.DriveType.CDRom
 
                     Case IO.DriveType.Fixed
-                        Dim cxVolumen As String = info.VolumeLabel.ToString
-                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad.ToString, cxVolumen)
+                        Dim cxVolumen As String = info.VolumeLabel
+                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad, cxVolumen)
 
 
                     Case IO.DriveType.Network
 
                     Case IO.DriveType.NoRootDirectory
-                        Dim cxVolumen As String = info.VolumeLabel.ToString
-                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad.ToString, cxVolumen)
+                        Dim cxVolumen As String = info.VolumeLabel
+                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad, cxVolumen)
 
                     Case IO.DriveType.Ram
 
                     Case IO.DriveType.Removable
-                        Dim cxVolumen As String = info.VolumeLabel.ToString
-                        Call sbSENTINELA_ObtenerInfoUSB(sUnidad.ToString, cxVolumen)
+                        Dim cxVolumen As String = info.VolumeLabel
+                        Call sbSENTINELA_ObtenerInfoUSB(sUnidad, cxVolumen)
 
 
                     Case IO.DriveType.Unknown
-                        Dim cxVolumen As String = info.VolumeLabel.ToString
-                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad.ToString, cxVolumen)
+                        Dim cxVolumen As String = info.VolumeLabel
+                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad, cxVolumen)
 
                     Case Else
-                        Dim cxVolumen As String = info.VolumeLabel.ToString
-                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad.ToString, cxVolumen)
+                        Dim cxVolumen As String = info.VolumeLabel
+                        Call sbSENTINELA_ObtenerInfoHDD(sUnidad, cxVolumen)
 
 
                 End Select
@@ -195,7 +195,7 @@ Public Class frmSentinel
                         If sUnidadFormat = sUnidadConsulta Then 'Agregar unidad USB
 
                             Me.lstvUSB.LargeImageList = Me.ImageList1
-                            With Me.lstvUSB.Items.Add(sLetraDisco.ToString, 0)
+                            With Me.lstvUSB.Items.Add(sLetraDisco, 0)
 
 
                                 .SubItems.Add(sVolumen)
@@ -301,7 +301,7 @@ Public Class frmSentinel
                         If sUnidadFormat = sUnidadConsulta Then 'Agregar unidad
 
                             Me.lstvUSB.LargeImageList = Me.ImageList1
-                            With Me.lstvUSB.Items.Add(sLetraDisco.ToString, 0)
+                            With Me.lstvUSB.Items.Add(sLetraDisco, 0)
 
 
                                 .SubItems.Add(sVolumen)
