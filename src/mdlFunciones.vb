@@ -1,13 +1,8 @@
 Module mdlFunciones
   Public Function fnSENTINELA_FormatSerialNo(ByVal PnPID As String) As String
-    Dim arr As Object = Split(PnPID, "\")
+    Dim arr() As String = Split(PnPID, "\")
     ' Input without backslashes comes back whole; a trailing backslash yields "".
-    Dim SerialNo As Object = arr(UBound(arr))
-    If SerialNo <> "" Then
-      Return CStr(SerialNo)
-    Else
-      Return CStr(SerialNo)
-    End If
+    Return arr(UBound(arr))
   End Function
 
 End Module
