@@ -129,8 +129,6 @@ Public Class frmSentinel
             Dim sUnidadFormat As String = sUnidad.Substring(0, 2) ' primer dos caracteres
             Dim sUnidadConsulta As String = ""
 
-            Dim icononumero As Integer
-
             'Consultar por USB
             Using searcher As New ManagementObjectSearcher("SELECT * FROM Win32_DiskDrive WHERE InterfaceType='USB'")
 
@@ -209,10 +207,6 @@ Public Class frmSentinel
 
                     End If
 
-                    ' Counts every disk the query returns, matched or not; rows take image 0, the
-                    ' only image in the list.
-                    icononumero += 1
-
                 Next
 
             End Using
@@ -244,8 +238,6 @@ Public Class frmSentinel
 
             Dim sUnidadFormat As String = sUnidad.Substring(0, 2) ' primer dos caracteres
             Dim sUnidadConsulta As String = ""
-
-            Dim icononumero As Integer
 
             'Consultar por discos
             Using searcher As New ManagementObjectSearcher("SELECT * FROM Win32_DiskDrive")
@@ -314,8 +306,6 @@ Public Class frmSentinel
                         End If
 
                     End If
-
-                    icononumero += 1
 
                 Next
 
