@@ -233,7 +233,7 @@ Public Class frmSentinel
             Dim sNombreParticion As String = ""
             Dim sLetraParticion As String = ""
 
-            Dim sSerieUSB As String = ""
+            Dim sSerieHDD As String = ""
             Dim sMFG As String = ""
 
             Dim sUnidadFormat As String = sUnidad.Substring(0, 2) ' primer dos caracteres
@@ -252,9 +252,9 @@ Public Class frmSentinel
                         sLetraDisco = ""
                         sUnidadConsulta = ""
 
-                        sSerieUSB = moDrive("PNPDeviceID").ToString
-                        sSerieUSB = fnSENTINELA_FormatSerialNo(sSerieUSB)
-                        Dim sNombreUSB As String = moDrive("Description").ToString
+                        sSerieHDD = moDrive("PNPDeviceID").ToString
+                        sSerieHDD = fnSENTINELA_FormatSerialNo(sSerieHDD)
+                        Dim sNombreHDD As String = moDrive("Description").ToString
 
                         'Consultar por informacion de particiones
 
@@ -298,7 +298,7 @@ Public Class frmSentinel
 
                                 .SubItems.Add(sVolumen)
 
-                                .SubItems.Add(sSerieUSB)
+                                .SubItems.Add(sSerieHDD)
 
 
                             End With
